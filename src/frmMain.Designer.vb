@@ -20,21 +20,21 @@ Partial Class frmMain
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
-        Me.DispalyHex = New System.Windows.Forms.TextBox()
+        Me.DisplayHex = New System.Windows.Forms.TextBox()
         Me.LoadFile = New System.Windows.Forms.Button()
         Me.OpenDia = New System.Windows.Forms.OpenFileDialog()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
         Me.SuspendLayout()
         '
-        'DispalyHex
+        'DisplayHex
         '
-        Me.DispalyHex.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DispalyHex.Location = New System.Drawing.Point(2, 1)
-        Me.DispalyHex.Multiline = True
-        Me.DispalyHex.Name = "DispalyHex"
-        Me.DispalyHex.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.DispalyHex.Size = New System.Drawing.Size(645, 444)
-        Me.DispalyHex.TabIndex = 0
+        Me.DisplayHex.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DisplayHex.Location = New System.Drawing.Point(2, 1)
+        Me.DisplayHex.Multiline = True
+        Me.DisplayHex.Name = "DisplayHex"
+        Me.DisplayHex.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.DisplayHex.Size = New System.Drawing.Size(645, 444)
+        Me.DisplayHex.TabIndex = 0
         '
         'LoadFile
         '
@@ -59,7 +59,7 @@ Partial Class frmMain
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(769, 447)
         Me.Controls.Add(Me.LoadFile)
-        Me.Controls.Add(Me.DispalyHex)
+        Me.Controls.Add(Me.DisplayHex)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmMain"
         Me.Text = "Hex View"
@@ -67,7 +67,7 @@ Partial Class frmMain
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents DispalyHex As System.Windows.Forms.TextBox
+    Friend WithEvents DisplayHex As System.Windows.Forms.TextBox
     Friend WithEvents LoadFile As System.Windows.Forms.Button
     Friend WithEvents OpenDia As System.Windows.Forms.OpenFileDialog
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog

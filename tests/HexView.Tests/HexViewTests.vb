@@ -8,7 +8,7 @@ Public Class HexViewTests
     ' returns the text box's text after the click.
     Private Function ClickLoadFile(answer As Action(Of Form)) As String
         Dim form As New HexView.frmMain()
-        Dim display As Control = form.Controls("DispalyHex")
+        Dim display As Control = form.Controls("DisplayHex")
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form)
