@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Text
 
 Public Class frmMain
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadFile.Click
+    Private Sub LoadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadFile.Click
         Dim HexOut As New StringBuilder
         Dim HexStr As String = ""
         Dim WhatIsIt As String = ""
