@@ -39,7 +39,7 @@ Public Class frmMain
                 WhatIsIt = ""
                 HowMany = HowMany + 10
             Loop While BoJe < UBound(FromFile)
-            DisplayHex.Text = (HexOut.ToString())
+            DisplayHex.Text = HexOut.ToString()
         End If
     End Sub
 End Class
