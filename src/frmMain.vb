@@ -7,16 +7,16 @@ Public Class frmMain
         Dim HexOut As New StringBuilder
         Dim HexStr As String = ""
         Dim WhatIsIt As String = ""
-        Dim HowMany As Integer = 0
-        Dim BoJe As Integer = 0
+        Dim LineStart As Integer = 0
+        Dim LineEnd As Integer = 0
         OpenDia.Filter = "All Files|*.*"
         If OpenDia.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim FromFile() As Byte
             FromFile = File.ReadAllBytes(OpenDia.FileName)
 
             Do
-                BoJe = HowMany + 9
-                For i As Integer = HowMany To BoJe
+                LineEnd = LineStart + 9
+                For i As Integer = LineStart To LineEnd
                     ' Padding matches each byte's four-character hex cell so the character column
                     ' stays aligned.
                     If i > UBound(FromFile) Then
@@ -37,8 +37,8 @@ Public Class frmMain
                 Next
                 HexOut.Append("    |    " & WhatIsIt & vbNewLine)
                 WhatIsIt = ""
-                HowMany = HowMany + 10
-            Loop While BoJe < UBound(FromFile)
+                LineStart = LineStart + 10
+            Loop While LineEnd < UBound(FromFile)
             DisplayHex.Text = HexOut.ToString()
         End If
     End Sub
